@@ -10,6 +10,7 @@ Partial Public Class Form1
     End Sub
 
     Dim tic As Integer
+    Dim switch(9) As Integer
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         start_evaluation()
         ' "&H378" evaluates to 888, the address shown in the status bar. Sending 0 at startup

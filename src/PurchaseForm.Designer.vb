@@ -1,0 +1,63 @@
+Partial Class PurchaseForm
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    Friend WithEvents lblText As System.Windows.Forms.Label
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.lblText = New System.Windows.Forms.Label
+        Me.btnOK = New System.Windows.Forms.Button
+        Me.SuspendLayout()
+        '
+        'lblText
+        '
+        Me.lblText.Location = New System.Drawing.Point(16, 16)
+        Me.lblText.Name = "lblText"
+        Me.lblText.Size = New System.Drawing.Size(320, 64)
+        Me.lblText.TabIndex = 0
+        Me.lblText.Text = "The evaluation time of Stepper Motor Controller is over." & vbCrLf & vbCrLf & "The full version is bought at www.motorsteps.example"
+        '
+        'btnOK
+        '
+        Me.btnOK.BackColor = System.Drawing.Color.FloralWhite
+        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnOK.Location = New System.Drawing.Point(140, 88)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(72, 23)
+        Me.btnOK.TabIndex = 1
+        Me.btnOK.Text = "OK"
+        '
+        'PurchaseForm
+        '
+        Me.AcceptButton = Me.btnOK
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(352, 128)
+        Me.Controls.Add(Me.btnOK)
+        Me.Controls.Add(Me.lblText)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "PurchaseForm"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Purchase"
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class
