@@ -92,8 +92,8 @@ Public Class Form1Tests
     Public Sub ExitAndTheEndOfTheTrialEndTheProgram(ByVal job As String, ByVal printed As String)
         Dim child As New Process With {.StartInfo = New ProcessStartInfo(Process.GetCurrentProcess().MainModule.FileName, """" & GetType(Form1Tests).Assembly.Location & """ " & job) With {.UseShellExecute = False, .RedirectStandardOutput = True}}
         child.Start()
+        If Not child.WaitForExit(30000) Then child.Kill() : child.WaitForExit()
         Dim output As String = child.StandardOutput.ReadToEnd()
-        If Not child.WaitForExit(30000) Then child.Kill()
         Assert.Equal(0, child.ExitCode)
         Assert.Contains(printed, output)
     End Sub

@@ -5,6 +5,7 @@
 Module Helpers
     Declare Function dup Lib "libc" (ByVal fd As Integer) As Integer
     Declare Function dup2 Lib "libc" (ByVal fd As Integer, ByVal fd2 As Integer) As Integer
+    Declare Function close Lib "libc" (ByVal fd As Integer) As Integer
 
     Sub Tick(ByVal timer As Timer, Optional ByVal times As Integer = 1)
         For i As Integer = 1 To times
@@ -22,9 +23,12 @@ Module Helpers
                 action()
             Finally
                 dup2(saved, 1)
+                close(saved)
             End Try
         End Using
-        Return IO.File.ReadAllLines(file).Where(Function(l) l.StartsWith("888 ")).Select(Function(l) CInt(l.Substring(4))).ToArray()
+        Dim lines As String() = IO.File.ReadAllLines(file)
+        IO.File.Delete(file)
+        Return lines.Where(Function(l) l.StartsWith("888 ")).Select(Function(l) CInt(l.Substring(4))).ToArray()
     End Function
 
     ''' <summary>Once ShowDialog shows the dialog of the given type, hands its title and text to seen and clicks its OK.</summary>
