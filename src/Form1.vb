@@ -202,12 +202,17 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub cboDirection_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDirection.SelectedIndexChanged
+        ' The backward tables run the forward ones in reverse, so a reversal maps tic onto the
+        ' other table: its next step is the pattern next to the current one. At tic 0 the other
+        ' table starts at its first step, which repeats the last pattern of a full cycle.
+        If tic > 0 And stepping = "Half Stepping" Then : tic = (9 - tic) Mod 8
+        ElseIf tic > 0 Then : tic = (5 - tic) Mod 4
+        End If
         direction = cboDirection.SelectedItem
     End Sub
     Private Sub cboStepping_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboStepping.SelectedIndexChanged
         ' Every pattern shares tic, so it is reset here to begin the new pattern at its first
-        ' step. Changing direction does not reset it, so the new direction carries on from the
-        ' current count.
+        ' step. Changing direction remaps it instead (see cboDirection_SelectedIndexChanged).
         tic = 0
         stepping = cboStepping.SelectedItem
     End Sub

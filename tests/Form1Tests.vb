@@ -55,12 +55,11 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub SteppingRestartsItsPatternButDirectionCarriesOn()
+    Public Sub SteppingRestartsItsPatternAndDirectionStepsBackFromTheCurrentOne()
         frm.Show()
-        Tick(frm.TimerSequence, 2)
+        Tick(frm.TimerSequence, 3)
         frm.cboDirection.SelectedItem = "Backward"
-        Tick(frm.TimerSequence)
-        Assert.EndsWith("Data: 2", frm.status_bar.Text)
+        Assert.Equal({2, 1}, PortWrites(Sub() Tick(frm.TimerSequence, 2)))
         frm.cboStepping.SelectedItem = "High Torque Stepping"
         Tick(frm.TimerSequence)
         Assert.EndsWith("Data: 9", frm.status_bar.Text)
