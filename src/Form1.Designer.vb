@@ -26,7 +26,7 @@ Partial Class Form1
     Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
-    Friend WithEvents nmuExit As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuExit As System.Windows.Forms.MenuItem
     Friend WithEvents mnuConnections As System.Windows.Forms.MenuItem
     Friend WithEvents TimerSequence As System.Windows.Forms.Timer
     Friend WithEvents mnuAbout As System.Windows.Forms.MenuItem
@@ -55,7 +55,7 @@ Partial Class Form1
         Me.Label3 = New System.Windows.Forms.Label
         Me.MainMenu1 = New System.Windows.Forms.MainMenu
         Me.MenuItem1 = New System.Windows.Forms.MenuItem
-        Me.nmuExit = New System.Windows.Forms.MenuItem
+        Me.mnuExit = New System.Windows.Forms.MenuItem
         Me.MenuItem2 = New System.Windows.Forms.MenuItem
         Me.mnuConnections = New System.Windows.Forms.MenuItem
         Me.mnuAbout = New System.Windows.Forms.MenuItem
@@ -144,13 +144,13 @@ Partial Class Form1
         'MenuItem1
         '
         Me.MenuItem1.Index = 0
-        Me.MenuItem1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.nmuExit})
+        Me.MenuItem1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuExit})
         Me.MenuItem1.Text = "&File"
         '
-        'nmuExit
+        'mnuExit
         '
-        Me.nmuExit.Index = 0
-        Me.nmuExit.Text = "&Exit"
+        Me.mnuExit.Index = 0
+        Me.mnuExit.Text = "&Exit"
         '
         'MenuItem2
         '

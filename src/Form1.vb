@@ -176,7 +176,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub nmuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nmuExit.Click
+    Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
         End
     End Sub
     Private Sub mnuConnections_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuConnections.Click

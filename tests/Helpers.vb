@@ -49,7 +49,7 @@ Module Helpers
     Sub Main(ByVal args() As String)
         Dim frm As New Form1
         frm.Show()
-        If args(0) = "exit" Then frm.nmuExit.PerformClick()
+        If args(0) = "exit" Then frm.mnuExit.PerformClick()
         If args(0) = "trial" Then
             ClickOKWhenShown(GetType(PurchaseForm), AddressOf Console.WriteLine)
             Tick(frm.TimerEvaluation, 59)
