@@ -223,7 +223,7 @@ Partial Public Class Form1
     ''' A non-numeric, empty, zero or negative value makes the Interval assignment throw. Writing 1
     ''' back raises this handler again, which then sets a 1 ms interval.
     ''' </summary>
-    Private Sub txtSpeed_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSpeed.TextChanged
+    Private Sub txtSpeed_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSpeed.TextChanged
         Try
             TimerSequence.Interval = txtSpeed.Text
         Catch ex As Exception
