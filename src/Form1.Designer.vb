@@ -17,7 +17,7 @@ Partial Class Form1
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
-    Friend WithEvents l As System.Windows.Forms.Label
+    Friend WithEvents lblPin2 As System.Windows.Forms.Label
     Friend WithEvents btn2 As System.Windows.Forms.Button
     Friend WithEvents btn3 As System.Windows.Forms.Button
     Friend WithEvents btn4 As System.Windows.Forms.Button
@@ -50,7 +50,7 @@ Partial Class Form1
         Me.btn2 = New System.Windows.Forms.Button
         Me.btn3 = New System.Windows.Forms.Button
         Me.btn4 = New System.Windows.Forms.Button
-        Me.l = New System.Windows.Forms.Label
+        Me.lblPin2 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
         Me.MainMenu1 = New System.Windows.Forms.MainMenu
@@ -110,14 +110,14 @@ Partial Class Form1
         Me.btn4.TabStop = False
         Me.btn4.Text = "0"
         '
-        'l
+        'lblPin2
         '
-        Me.l.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.l.Location = New System.Drawing.Point(208, 16)
-        Me.l.Name = "l"
-        Me.l.Size = New System.Drawing.Size(40, 16)
-        Me.l.TabIndex = 18
-        Me.l.Text = "PIN 2"
+        Me.lblPin2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPin2.Location = New System.Drawing.Point(208, 16)
+        Me.lblPin2.Name = "lblPin2"
+        Me.lblPin2.Size = New System.Drawing.Size(40, 16)
+        Me.lblPin2.TabIndex = 18
+        Me.lblPin2.Text = "PIN 2"
         '
         'Label2
         '
@@ -308,7 +308,7 @@ Partial Class Form1
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.l)
+        Me.Controls.Add(Me.lblPin2)
         Me.Controls.Add(Me.btn5)
         Me.Controls.Add(Me.btn4)
         Me.Controls.Add(Me.btn3)
